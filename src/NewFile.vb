@@ -138,7 +138,7 @@ Public Class 便签
             ' The checkbox is hidden and checked in the designer, so with those settings the
             ' stored text is encrypted. The grid and the desktop window get the plain text.
             If Me.CheckBox1加密.Checked = True Then
-                内容A = EncryptString(内容A, 生成密钥("ss2466s5fd0D"))
+                内容A = 加密数据(内容A, DES密钥("ss2466s5fd0D"))
             End If
 
             ' The button caption chooses between add and edit. Any caption other than "确定添加" takes
@@ -257,8 +257,8 @@ Public Class 便签
                 Dim set1便签s = xml.SelectNodes("set1便签箱/set1便签[便签号='" + Me.便签id + "']")
                 For Each set1便签 As System.Xml.XmlNode In set1便签s
                     ' Children are addressed by position. The order of the AppendChild calls in
-                    ' the add branch (0 内容 … 8 分, 13 是否加密) must stay the same, or edits land in
-                    ' the wrong fields.
+                    ' the add branch (0 内容 … 8 分, 13 是否加密, 14 x坐标, 15 y坐标) must stay the same,
+                    ' or edits land in the wrong fields. A note never placed holds 无 there, read as 0.
                     set1便签.ChildNodes(0).InnerText = 内容A
                     set1便签.ChildNodes(1).InnerText = Me.CheckBox1嵌入桌面.Checked
                     set1便签.ChildNodes(2).InnerText = 保存背景颜色
@@ -273,8 +273,8 @@ Public Class 便签
                     set1便签.ChildNodes(7).InnerText = Me.TextBox1时.Text
                     set1便签.ChildNodes(8).InnerText = Me.TextBox1分.Text
                     set1便签.ChildNodes(13).InnerText = Me.CheckBox1加密.Checked
-                    便签位置X = CInt(set1便签.ChildNodes(11).InnerText)
-                    便签位置Y = CInt(set1便签.ChildNodes(12).InnerText)
+                    便签位置X = Val(set1便签.ChildNodes(14).InnerText)
+                    便签位置Y = Val(set1便签.ChildNodes(15).InnerText)
                 Next
                 xml.Save(保存文件名)
                 '添加到桌面
@@ -284,16 +284,17 @@ Public Class 便签
                 Else
                     显示内容 = Me.便签时间 + 显示内容
                 End If
-                主窗体.DataGridView1桌面便签.Rows(主窗体.DataGridView1桌面便签.CurrentRow.Index).Cells("桌面便签内容").Value = 显示内容
+                主窗体.DataGridView1桌面便签.Rows(主窗体.DataGridView1桌面便签.CurrentRow.Index).Cells("便签内容").Value = 显示内容
                 主窗体.DataGridView1桌面便签.Rows(主窗体.DataGridView1桌面便签.CurrentRow.Index).DefaultCellStyle.BackColor = 代码转颜色(保存背景颜色)
                 主窗体.DataGridView1桌面便签.Rows(主窗体.DataGridView1桌面便签.CurrentRow.Index).DefaultCellStyle.ForeColor = 代码转颜色(保存字体颜色)
                 '修改嵌入桌面窗体
                 Dim 遍历1 As Integer
                 ' The upper bound is fixed when the loop starts. RemoveAt shortens the list, so
-                ' Exit For is needed to stop indexing past the end. Only the first matching window
-                ' is removed.
+                ' Exit For is needed to stop indexing past the end. The first matching window is
+                ' closed and removed.
                 For 遍历1 = 0 To 桌面便签集合.Count - 1
                     If CType(桌面便签集合(遍历1), 显示便签).便签id = 便签id Then
+                        桌面便签集合(遍历1).Close()
                         桌面便签集合.RemoveAt(遍历1)
                         Exit For
                     End If

@@ -6,7 +6,7 @@ Public Class 收藏夹
     End Sub
     Private Sub Button1确定添加_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1确定添加.Click
         ' The button text picks the mode, and each branch closes the form after saving.
-        If Button1确定添加.Text = "确定修改" Then
+        If Button1确定添加.Text = "确定添加" Then
             If TextBox1名称.Text.Trim() = "" Then
                 C.显示提示("请输入名称", TextBox1名称)
                 TextBox1名称.Focus()
@@ -28,18 +28,18 @@ Public Class 收藏夹
 
             Dim m_browser_list As New XmlDocument
             m_browser_list.Load(C.收藏夹路径)
-            Dim m_browser As XmlNode = m_browser_list.SelectSingleNode("/剑儿音速启动便签收藏夹启动/")
+            Dim m_browser As XmlNode = m_browser_list.SelectSingleNode("/剑儿音速启动便签收藏夹启动")
 
             Dim m_Element As XmlElement = m_browser_list.CreateElement("浏览访问")
 
             Dim m_Element_1 As XmlElement = m_browser_list.CreateElement("名称")
             ' Use the same key text as everywhere else the list is read, or the stored values
             ' cannot be decrypted.
-            m_Element_1.InnerText = C.加密字符串(TextBox1名称.Text.Trim(), C.生成密钥("20099998"))
+            m_Element_1.InnerText = C.加密数据(TextBox1名称.Text.Trim(), C.DES密钥("20099998"))
             m_Element.AppendChild(m_Element_1)
 
             Dim m_Element_2 As XmlElement = m_browser_list.CreateElement("网址")
-            m_Element_2.InnerText = C.加密字符串(TextBox1网址.Text.Trim(), C.生成密钥("20099998"))
+            m_Element_2.InnerText = C.加密数据(TextBox1网址.Text.Trim(), C.DES密钥("20099998"))
             m_Element.AppendChild(m_Element_2)
 
             Dim m_Element_3 As XmlElement = m_browser_list.CreateElement("排序")
@@ -65,7 +65,7 @@ Public Class 收藏夹
             Me.Close()
         End If
 
-        If Button1确定添加.Text = "确定添加" Then
+        If Button1确定添加.Text = "确定修改" Then
             If TextBox1名称.Text.Trim() = "" Then
                 C.显示提示("请输入名称", TextBox1名称)
                 TextBox1名称.Focus()
@@ -87,12 +87,12 @@ Public Class 收藏夹
             m_browser_list.Load(C.收藏夹路径)
             ' Tag is joined straight into the XPath, so it must hold the text that selects the
             ' entry. Every matching node is overwritten.
-            Dim m_necess As XmlNodeList = m_browser_list.SelectNodes("/剑儿音速启动便签收藏夹启动/浏览访问" & Button1确定添加.Tag & "/")
+            Dim m_necess As XmlNodeList = m_browser_list.SelectNodes("/剑儿音速启动便签收藏夹启动/浏览访问" & Button1确定添加.Tag)
             For Each m_node As XmlNode In m_necess
                 ' Children are addressed by position, so entries must keep the order 名称, 网址, 排序
                 ' that the other branch writes.
-                m_node.ChildNodes(0).InnerText = C.加密字符串(TextBox1名称.Text.Trim(), C.生成密钥("20099998"))
-                m_node.ChildNodes(1).InnerText = C.加密字符串(TextBox1网址.Text.Trim(), C.生成密钥("20099998"))
+                m_node.ChildNodes(0).InnerText = C.加密数据(TextBox1名称.Text.Trim(), C.DES密钥("20099998"))
+                m_node.ChildNodes(1).InnerText = C.加密数据(TextBox1网址.Text.Trim(), C.DES密钥("20099998"))
                 m_node.ChildNodes(2).InnerText = TextBox1排序.Text.Trim()
             Next
             m_browser_list.Save(C.收藏夹路径)
