@@ -74,7 +74,14 @@ Public Module 界面
                        Dim 对话框 = TryCast(f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic)?.GetValue(f), T)
                        If 对话框 Is Nothing Then Return False
                        设置(对话框)
-                       f.DialogResult = DialogResult.OK
+                       If TypeOf 对话框 Is FileDialog Then
+                           ' The file dialog takes its answer from its name box and Open button.
+                           Dim 私有 = Function(名称 As String) GetType(FileDialog).GetField(名称, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(对话框)
+                           CType(私有("fileNameComboBox"), ComboBox).Text = CType(对话框, Object).FileName
+                           CType(私有("openSaveButton"), Button).PerformClick()
+                       Else
+                           f.DialogResult = DialogResult.OK
+                       End If
                        Return True
                    End Function)
     End Sub
