@@ -166,8 +166,8 @@ Public Module 公共模块
         Dim 条目 = xml.SelectNodes("/" & 收藏夹根 & "/浏览访问").Cast(Of XmlNode)().OrderByDescending(Function(n) Val(n("排序").InnerText))
         For Each n As XmlNode In 条目
             网页.AppendFormat("<p><a href=""{0}"">{1}</a> <a href=""edit:{2}"">编辑</a></p>",
-                            Net.WebUtility.HtmlEncode(解密数据(n("网址").InnerText, DES密钥("20099998"))),
-                            Net.WebUtility.HtmlEncode(解密数据(n("名称").InnerText, DES密钥("20099998"))),
+                            Security.SecurityElement.Escape(解密数据(n("网址").InnerText, DES密钥("20099998"))),
+                            Security.SecurityElement.Escape(解密数据(n("名称").InnerText, DES密钥("20099998"))),
                             n("更新时间").InnerText)
         Next
         Dim 页面 As String = Path.Combine(Application.StartupPath, "收藏夹.html")

@@ -171,6 +171,15 @@ Public Module 界面
         Return File.ReadAllText(记录文件)
     End Function
 
+    Public Function 日志长度() As Integer
+        Return File.ReadAllText(程序文件路径("错误日志.txt")).Length
+    End Function
+
+    ' What the error log gained since it had the given length.
+    Public Function 新日志(ByVal 长度 As Integer) As String
+        Return File.ReadAllText(程序文件路径("错误日志.txt")).Substring(长度)
+    End Function
+
     Public Function 程序文件路径(ByVal 名称 As String) As String
         Return Path.Combine(Application.StartupPath, 名称)
     End Function
