@@ -8,7 +8,7 @@ Imports System.Threading
 ''' </summary>
 Public Module 界面
     Private ReadOnly 队列 As New BlockingCollection(Of Action)
-    Private ReadOnly 应答 As New Queue(Of Func(Of Form, Boolean))
+    Private ReadOnly 应答 As New List(Of Func(Of Form, Boolean))
     Public ReadOnly 消息 As New List(Of String)
     Public ReadOnly 目录 As String = Path.Combine(Path.GetTempPath(), "lorbenor测试")
     Private ReadOnly 程序文件 As String() = {"便签.xml", "收藏夹.xml", "收藏夹.html", "软件列表.mbj", "皮肤.dll", "备忘录.dat", "错误日志.txt", "设置\设置.ini", "记录.txt"}
@@ -60,8 +60,8 @@ Public Module 界面
                                     If f.GetType().Name = "MessageBoxForm" Then
                                         消息.Add(String.Join(" ", f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Select(Function(x) TryCast(x.GetValue(f), String))))
                                         f.Close()
-                                    ElseIf 应答.Count > 0 AndAlso f.Modal AndAlso 应答.Peek()(f) Then
-                                        应答.Dequeue()
+                                    ElseIf f.Modal Then
+                                        应答.Remove(应答.FirstOrDefault(Function(回答) 回答(f)))
                                     End If
                                 Next
                             End Sub
@@ -70,7 +70,7 @@ Public Module 界面
 
     ''' <summary>Answers the next common dialog of type T with OK, after setting it up.</summary>
     Public Sub 选择(Of T As CommonDialog)(ByVal 设置 As Action(Of T))
-        应答.Enqueue(Function(f)
+        应答.Add(Function(f)
                        Dim 对话框 = TryCast(f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic)?.GetValue(f), T)
                        If 对话框 Is Nothing Then Return False
                        设置(对话框)
@@ -86,9 +86,18 @@ Public Module 界面
                    End Function)
     End Sub
 
+    ''' <summary>Answers the next window of type T that the program opens modally.</summary>
+    Public Sub 回答(Of T As Form)(ByVal 动作 As Action(Of T))
+        应答.Add(Function(f)
+                   If Not TypeOf f Is T Then Return False
+                   动作(CType(f, T))
+                   Return True
+               End Function)
+    End Sub
+
     ''' <summary>Types the text into the next input box and presses OK.</summary>
     Public Sub 输入(ByVal 文本 As String)
-        应答.Enqueue(Function(f)
+        应答.Add(Function(f)
                        Dim 框 = f.Controls.OfType(Of TextBox)().FirstOrDefault()
                        If f.GetType() IsNot GetType(Form) OrElse 框 Is Nothing Then Return False
                        框.Text = 文本
