@@ -747,7 +747,7 @@ Partial Public Class Form1
     ''' <summary>打开网站或Windows自带程序，目标在各图标的Tag里</summary>
     Private Sub 快捷方式_Click(sender As Object, e As EventArgs) Handles PictureBox1淘宝.Click, PictureBox1京东.Click, PictureBox1当当购物.Click, PictureBox1卓越网购物.Click, PictureBox1天猫.Click, PictureBox1支付宝.Click, PictureBox2财付通.Click, PictureBox1百度一下.Click, PictureBox1打开谷歌.Click, PictureBox1查询快递.Click, PictureBox1我的电脑.Click, PictureBox1计算器.Click, PictureBox2IE浏览器.Click, PictureBox2cmd.Click
         Try
-            Process.Start(CType(sender, Control).Tag)
+            Process.Start(CStr(CType(sender, Control).Tag))
         Catch ex As Exception
             写入错误日志(ex.Message.ToString & vbCrLf & ex.StackTrace.ToString)
         End Try
@@ -776,12 +776,12 @@ Partial Public Class Form1
 
     Private Sub PictureBox1截取屏幕到剪贴板_Click(sender As Object, e As EventArgs) Handles PictureBox1截取屏幕到剪贴板.Click
         Dim 屏幕 As Rectangle = Screen.PrimaryScreen.Bounds
-        Using 图 As New Bitmap(屏幕.Width, 屏幕.Height)
-            Using g As Graphics = Graphics.FromImage(图)
-                g.CopyFromScreen(屏幕.Location, Point.Empty, 屏幕.Size)
-            End Using
-            Clipboard.SetImage(图)
+        ' The clipboard keeps the image, so it is not disposed here.
+        Dim 图 As New Bitmap(屏幕.Width, 屏幕.Height)
+        Using g As Graphics = Graphics.FromImage(图)
+            g.CopyFromScreen(屏幕.Location, Point.Empty, 屏幕.Size)
         End Using
+        Clipboard.SetImage(图)
         MsgBox("已截取屏幕到剪贴板")
     End Sub
 

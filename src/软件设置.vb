@@ -42,7 +42,7 @@ Public Class 软件设置
         TextBox1Y.Text = 动画速度
         TextBox1宽度.Text = 窗体宽度
         TextBox1高度.Text = 窗体高度
-        ComboBox1动画方式.Text = 动画方式
+        ComboBox1动画方式.Text = If(动画方式 = "", "直接显示", 动画方式)
         ComboBox1默认视图.SelectedItem = 默认视图
         TextBox1密码.Text = 设置密码
     End Sub

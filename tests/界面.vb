@@ -152,6 +152,10 @@ Public Module 界面
         对象.GetType().GetMethods(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).First(Function(m) m.Name = 名称).Invoke(对象, {参数})
     End Sub
 
+    Public Sub 点击(ByVal 图标 As PictureBox)
+        调用(图标, "OnClick", EventArgs.Empty)
+    End Sub
+
     ''' <summary>Drags the paths over the control and drops them; gives the effect the drag got.</summary>
     Public Function 拖放(ByVal 控件 As Control, ParamArray 路径 As String()) As DragDropEffects
         Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, 路径), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)

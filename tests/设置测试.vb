@@ -1,8 +1,4 @@
 Public Class 设置测试
-    Private Shared Sub 点击(ByVal 图标 As PictureBox)
-        调用(图标, "OnClick", EventArgs.Empty)
-    End Sub
-
     Private Shared Sub 设置密码为芝麻()
         File.AppendAllText(程序文件路径("设置/设置.ini"), vbLf & "设置密码=芝麻")
     End Sub
@@ -16,7 +12,6 @@ Public Class 设置测试
                                  d.TextBox1Y.Text = "120"
                                  d.TextBox1宽度.Text = "500"
                                  d.TextBox1高度.Text = "400"
-                                 d.ComboBox1动画方式.Text = "直接显示"
                                  d.ComboBox1默认视图.SelectedItem = "小图标"
                                  d.TextBox1密码.Text = "芝麻"
                                  d.Button1保存.PerformClick()
