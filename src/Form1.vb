@@ -496,8 +496,7 @@ Partial Public Class Form1
     ''' <summary>启动时显示所有便签，嵌入桌面的放到桌面，今天的提醒放进提醒列表</summary>
     Public Sub 便签当期窗体()
         Try
-            Dim xml As New XmlDocument
-            xml.Load(保存文件名)
+            Dim xml As XmlDocument = 便签文件()
             For Each 便签1 As XmlNode In xml.SelectNodes("set1便签箱/set1便签")
                 Dim 时间 As String = 便签1("新建时间").InnerText
                 Dim 显示内容 As String = 便签文字(便签1)
@@ -518,6 +517,12 @@ Partial Public Class Form1
             写入错误日志(ex.Message.ToString & vbCrLf & ex.StackTrace.ToString)
         End Try
     End Sub
+
+    Private Function 便签文件() As XmlDocument
+        Dim xml As New XmlDocument
+        xml.Load(保存文件名)
+        Return xml
+    End Function
 
     Private Function 查找便签(ByVal xml As XmlDocument, ByVal id As String) As XmlNode
         Return xml.SelectSingleNode("set1便签箱/set1便签[便签号='" + id + "']")
@@ -553,9 +558,7 @@ Partial Public Class Form1
     Private Sub 编辑便签ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 编辑便签ToolStripMenuItem.Click
         Try
             If DataGridView1桌面便签.CurrentRow Is Nothing Then Return
-            Dim xml As New XmlDocument
-            xml.Load(保存文件名)
-            Dim 便签1 As XmlNode = 查找便签(xml, DataGridView1桌面便签.CurrentRow.Cells(0).Value)
+            Dim 便签1 As XmlNode = 查找便签(便签文件(), DataGridView1桌面便签.CurrentRow.Cells(0).Value)
             Dim 窗体 As New 便签
             窗体.便签id = 便签1("便签号").InnerText
             窗体.内容 = 便签文字(便签1)
@@ -584,8 +587,7 @@ Partial Public Class Form1
         Try
             If DataGridView1桌面便签.CurrentRow Is Nothing Then Return
             Dim id As String = DataGridView1桌面便签.CurrentRow.Cells(0).Value
-            Dim xml As New XmlDocument
-            xml.Load(保存文件名)
+            Dim xml As XmlDocument = 便签文件()
             Dim 便签1 As XmlNode = 查找便签(xml, id)
             If 便签1 IsNot Nothing Then 便签1.ParentNode.RemoveChild(便签1)
             xml.Save(保存文件名)
@@ -611,9 +613,7 @@ Partial Public Class Form1
                 已显示.Show()
                 已显示.Activate()
             Else
-                Dim xml As New XmlDocument
-                xml.Load(保存文件名)
-                显示到桌面(查找便签(xml, id))
+                显示到桌面(查找便签(便签文件(), id))
             End If
         Catch ex As Exception
             写入错误日志(ex.Message.ToString & vbCrLf & ex.StackTrace.ToString)
@@ -628,10 +628,8 @@ Partial Public Class Form1
                 Dim 时分 As String() = 时间(1).Split("点"c)
                 If Now >= CDate(时间(0)).AddHours(Val(时分(0))).AddMinutes(Val(时分(1))) Then
                     DataGridView1便签提醒.Rows.Remove(行)
-                    Dim xml As New XmlDocument
-                    xml.Load(保存文件名)
                     Dim 提醒1 As New 提醒
-                    提醒1.RichTextBox1.Text = 便签文字(查找便签(xml, 行.Cells(0).Value))
+                    提醒1.RichTextBox1.Text = 便签文字(查找便签(便签文件(), 行.Cells(0).Value))
                     提醒1.Show()
                 End If
             Next
