@@ -3,6 +3,7 @@
 set -e
 cd "$(dirname "$0")/.."
 if ! command -v mono >/dev/null || ! command -v xvfb-run >/dev/null; then
+  export DEBIAN_FRONTEND=noninteractive
   apt-get update && apt-get install -y mono-complete xvfb xauth
 fi
 dotnet build tests/Tests.vbproj
