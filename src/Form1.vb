@@ -155,9 +155,8 @@ Partial Public Class Form1
                 End If
             End If
             '显示窗体******************************************************
-            Timer1隐藏窗口.Enabled = False
-            Timer1隐藏窗口.Interval = 100
             Timer1隐藏窗口.Enabled = 显示窗口
+            Timer1隐藏窗口.Interval = 100
             '设置窗体置顶
             Me.TopMost = True
             '加载高度，宽度
@@ -506,9 +505,9 @@ Partial Public Class Form1
                 Else
                     显示内容 = 时间 + 显示内容
                 End If
-                DataGridView1桌面便签.Rows.Add(便签1("便签号").InnerText, 显示内容, 便签1("背景颜色").InnerText, 便签1("字体颜色").InnerText)
-                DataGridView1桌面便签.Rows(DataGridView1桌面便签.Rows.Count - 1).DefaultCellStyle.BackColor = 代码转颜色(便签1("背景颜色").InnerText)
-                DataGridView1桌面便签.Rows(DataGridView1桌面便签.Rows.Count - 1).DefaultCellStyle.ForeColor = 代码转颜色(便签1("字体颜色").InnerText)
+                Dim 行 As DataGridViewRow = DataGridView1桌面便签.Rows(DataGridView1桌面便签.Rows.Add(便签1("便签号").InnerText, 显示内容, 便签1("背景颜色").InnerText, 便签1("字体颜色").InnerText))
+                行.DefaultCellStyle.BackColor = 代码转颜色(便签1("背景颜色").InnerText)
+                行.DefaultCellStyle.ForeColor = 代码转颜色(便签1("字体颜色").InnerText)
                 If 便签1("提醒").InnerText = "True" AndAlso 便签1("提醒时间").InnerText <> "" AndAlso CDate(便签1("提醒时间").InnerText) = Now.Date Then
                     DataGridView1便签提醒.Rows.Add(便签1("便签号").InnerText, 便签1("提醒时间").InnerText + "  " + 便签1("时").InnerText + "点" + 便签1("分").InnerText)
                 End If
