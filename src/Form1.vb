@@ -119,7 +119,7 @@ Partial Public Class Form1
             If My.Computer.FileSystem.FileExists(Application.StartupPath & "\背景.jpg") Then
                 Dim 背景图 As Image
                 背景图 = Image.FromFile(Application.StartupPath & "\背景.jpg")
-                ListView1我的软件.BackgroundImage = 背景图
+                ListView1我的软件.BackgroundImage = New Bitmap(背景图)
                 ListView1我的软件.BackgroundImageTiled = False
                 背景图.Dispose()
             End If
@@ -143,7 +143,7 @@ Partial Public Class Form1
 
                     设置 = RandoM.Next(10)
                     序号 = 时间数组.Split(","c)(设置)
-                    AnimateWindow(Me.Handle, 500, 序号)
+                    AnimateWindow(Me.Handle, 序号, &H80000) 'AW_BLEND 淡入
                 Else
                     ' Any other value is converted to the integer flags argument, and non-numeric
                     ' text throws here, skipping the size, TopMost, Show and version-timer steps

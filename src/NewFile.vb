@@ -33,6 +33,7 @@ Public Class 便签
                 效果背景颜色 = Me.Label3效果观看.BackColor
                 效果字体颜色 = Me.Label3效果观看.ForeColor
             Else  '表示修改便签
+                原始背景颜色 = Me.BackColor
                 效果背景颜色 = Me.BackColor
                 效果字体颜色 = Me.ForeColor
                 Me.RichTextBox1.Text = 内容
@@ -119,8 +120,8 @@ Public Class 便签
                 Exit Sub
             End If
 
-            ' 原始背景颜色 is set only in Load when adding. "恢复默认" keeps that colour as the saved
-            ' background.
+            ' 原始背景颜色 is the form's own colour, set in Load. "恢复默认" keeps that colour as the
+            ' saved background.
             Dim 保存背景颜色 As String = 颜色转代码(原始背景颜色.R, 原始背景颜色.G, 原始背景颜色.B)
             If Me.ComboBox1背景颜色选择.Text.Trim = "恢复默认" Then
 
@@ -183,7 +184,7 @@ Public Class 便签
                 提醒时秒.InnerText = Me.TextBox1分.Text
                 set1便签.AppendChild(提醒时秒)
                 Dim 创建时间 As String = ""
-                创建时间 = CStr(Now.Year) + CStr(Now.Month) + CStr(Now.Day) + CStr(Now.Hour) + CStr(Now.Minute) + CStr(Now.Second) + CStr(Now.Millisecond)
+                创建时间 = Now.ToString("yyyyMMddHHmmssfff")
                 Dim 便签号 As System.Xml.XmlElement = xml.CreateElement("便签号")
                 便签号.InnerText = 创建时间
                 set1便签.AppendChild(便签号)

@@ -51,9 +51,8 @@ Public Class 收藏夹
 
             m_Element.AppendChild(m_Element_5)
             Dim m_Element_6 As XmlElement = m_browser_list.CreateElement("更新时间")
-            ' The parts are joined without zero padding, so month 1 day 12 and month 11 day 2 both
-            ' give "112", and the length varies.
-            m_Element_6.InnerText = Now.Year & Now.Month & Now.Day & Now.Hour & Now.Minute & Now.Second & Now.Millisecond
+            ' Zero-padded parts, so different times never give the same digits.
+            m_Element_6.InnerText = Now.ToString("yyyyMMddHHmmssfff")
 
 
             m_Element.AppendChild(m_Element_6)
