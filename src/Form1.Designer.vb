@@ -69,7 +69,7 @@ Partial Class Form1
         Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripSeparator()
         Me.TabPage1备忘录 = New System.Windows.Forms.TabPage()
         Me.RichTextBox1备忘录 = New System.Windows.Forms.RichTextBox()
-        Me.WebBrowser1点广击告 = New System.Windows.Forms.WebBrowser()
+        Me.WebBrowser1点击广告 = New System.Windows.Forms.WebBrowser()
         Me.Panel3工具箱 = New System.Windows.Forms.Panel()
         Me.PictureBox1淘宝 = New System.Windows.Forms.PictureBox()
         Me.PictureBox1京东 = New System.Windows.Forms.PictureBox()
@@ -236,12 +236,12 @@ Partial Class Form1
         Me.TabPage1备忘录.Text = "备忘录"
         Me.RichTextBox1备忘录.Dock = System.Windows.Forms.DockStyle.Fill
         '
-        'WebBrowser1点广击告
+        'WebBrowser1点击广告
         '
-        Me.WebBrowser1点广击告.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.WebBrowser1点击广告.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.WebBrowser1点广击告.Location = New System.Drawing.Point(0, 400)
-        Me.WebBrowser1点广击告.Size = New System.Drawing.Size(340, 60)
+        Me.WebBrowser1点击广告.Location = New System.Drawing.Point(0, 400)
+        Me.WebBrowser1点击广告.Size = New System.Drawing.Size(340, 60)
         '
         'Panel3工具箱
         '
@@ -488,7 +488,7 @@ Partial Class Form1
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(340, 576)
         Me.Controls.Add(Me.Panel1)
-        Me.Controls.Add(Me.WebBrowser1点广击告)
+        Me.Controls.Add(Me.WebBrowser1点击广告)
         Me.Controls.Add(Me.Panel3工具箱)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.Panel3隐藏控件)
@@ -558,7 +558,7 @@ Partial Class Form1
     Friend WithEvents PictureBox1玩转颜色 As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox1汉字转拼音 As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox1html转js As System.Windows.Forms.PictureBox
-    Friend WithEvents WebBrowser1点广击告 As System.Windows.Forms.WebBrowser
+    Friend WithEvents WebBrowser1点击广告 As System.Windows.Forms.WebBrowser
     Friend WithEvents Panel3工具箱 As System.Windows.Forms.Panel
     Friend WithEvents PictureBox1我的电脑 As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox2IE浏览器 As System.Windows.Forms.PictureBox

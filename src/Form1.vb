@@ -36,8 +36,8 @@ Partial Public Class Form1
             Me.Hide()
 
             '防止重复启动
-            Dim mProcStartInfo As Process = Process.GetCurrentProcess()
-            Dim mProcess As Process() = Process.GetProcessesByName(mProcStartInfo.ProcessName)
+            Dim mCurrentProcess As Process = Process.GetCurrentProcess()
+            Dim mProcess As Process() = Process.GetProcessesByName(mCurrentProcess.ProcessName)
             Dim IsOpen As Boolean
 
             ' GetProcessesByName includes this process, so an upper bound above 0 means a second
@@ -72,9 +72,9 @@ Partial Public Class Form1
             '隐藏广告
             If 广告 <> "" Then
             Else
-                WebBrowser1点广击告.Visible = False
+                WebBrowser1点击广告.Visible = False
                 ' The hidden browser's height is given to the panel so no blank strip is left.
-                Panel1.Height = Panel1.Height + WebBrowser1点广击告.Height
+                Panel1.Height = Panel1.Height + WebBrowser1点击广告.Height
             End If
             '隐藏广告*****************************************************************************
             '1验证是否有设置文件***********************************************************************
@@ -126,31 +126,29 @@ Partial Public Class Form1
             Timer1便签提醒.Interval = 100
             Timer1便签提醒.Enabled = True
             '显示窗体
-            Dim 设置 As Integer
+            Dim 随机序号 As Integer
             Dim 时间数组 As String
-            Dim 序号 As String
-            Dim RandoM As Random
-            Dim 鼠标位置 As Point
-            If 启动方式.ToString <> "" And 动画速度.ToString <> "" Then
-                鼠标位置 = MousePosition
+            Dim 动画时间 As String
+            Dim 随机数 As Random
+            If 窗体X <> "" And 窗体Y <> "" Then
                 ' These two settings are used as the window's X and Y; if either is 0, 显示窗口 is
                 ' set.
-                Me.Location = New Point(启动方式, 动画速度)
+                Me.Location = New Point(窗体X, 窗体Y)
                 If 动画方式 = "直接显示" Then
                 ElseIf 动画方式 = "随机动画" Then
                     时间数组 = "300,500,1000,1500,2000,2500,3000,3500,4000,4500"
-                    RandoM = New Random
+                    随机数 = New Random
 
-                    设置 = RandoM.Next(10)
-                    序号 = 时间数组.Split(","c)(设置)
-                    AnimateWindow(Me.Handle, 序号, &H80000) 'AW_BLEND 淡入
+                    随机序号 = 随机数.Next(10)
+                    动画时间 = 时间数组.Split(","c)(随机序号)
+                    AnimateWindow(Me.Handle, 动画时间, &H80000) 'AW_BLEND 淡入
                 Else
                     ' Any other value is converted to the integer flags argument, and non-numeric
                     ' text throws here, skipping the size, TopMost, Show and version-timer steps
                     ' below.
                     AnimateWindow(Me.Handle, 500, 动画方式)
                 End If
-                If 启动方式 = 0 Or 动画速度 = 0 Then
+                If 窗体X = 0 Or 窗体Y = 0 Then
                     显示窗口 = True
                 End If
             End If
@@ -332,7 +330,7 @@ Partial Public Class Form1
             写入错误日志(ex.Message.ToString & vbCrLf & ex.StackTrace.ToString)
         End Try
     End Sub
-    Private Sub ToolStripMenuItem3Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub 托盘软件_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim i As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
         ' Items with an empty Tag launch nothing.
         If i.Tag <> "" Then
@@ -807,7 +805,7 @@ Partial Public Class Form1
         End While
         For i As Integer = 0 To ListView1我的软件.Items.Count - 1
             Dim 项 As New ToolStripMenuItem(ListView1我的软件.Items(i).Name) With {.Tag = ListView1我的软件.Items(i).Tag}
-            AddHandler 项.Click, AddressOf ToolStripMenuItem3Click
+            AddHandler 项.Click, AddressOf 托盘软件_Click
             ContextMenuStrip1托盘右键.Items.Insert(i, 项)
         Next
     End Sub

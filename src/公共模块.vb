@@ -8,8 +8,8 @@ Imports System.Xml
 ''' </summary>
 Public Module 公共模块
 
-    Public 启动方式 As String = ""
-    Public 动画速度 As String = ""
+    Public 窗体X As String = ""
+    Public 窗体Y As String = ""
     Public 动画方式 As String = ""
     Public 窗体宽度 As String = ""
     Public 窗体高度 As String = ""
@@ -75,15 +75,15 @@ Public Module 公共模块
 #Region "设置"
 
     Public Sub ReadConfigAll()
-        启动方式 = "" : 动画速度 = "" : 动画方式 = "" : 窗体宽度 = "" : 窗体高度 = "" : 默认视图 = "" : 设置密码 = "" : 更新地址 = ""
+        窗体X = "" : 窗体Y = "" : 动画方式 = "" : 窗体宽度 = "" : 窗体高度 = "" : 默认视图 = "" : 设置密码 = "" : 更新地址 = ""
         If Not File.Exists(设置目录) Then Return
         For Each 行 As String In File.ReadAllLines(设置目录)
             Dim i As Integer = 行.IndexOf("=")
             If i < 0 Then Continue For
             Dim 值 As String = 行.Substring(i + 1)
             Select Case 行.Substring(0, i)
-                Case "启动方式" : 启动方式 = 值
-                Case "动画速度" : 动画速度 = 值
+                Case "启动方式" : 窗体X = 值
+                Case "动画速度" : 窗体Y = 值
                 Case "动画方式" : 动画方式 = 值
                 Case "窗体宽度" : 窗体宽度 = 值
                 Case "窗体高度" : 窗体高度 = 值

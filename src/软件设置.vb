@@ -38,8 +38,8 @@ Public Class 软件设置
     End Sub
 
     Private Sub 软件设置_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        TextBox1X.Text = 启动方式
-        TextBox1Y.Text = 动画速度
+        TextBox1X.Text = 窗体X
+        TextBox1Y.Text = 窗体Y
         TextBox1宽度.Text = 窗体宽度
         TextBox1高度.Text = 窗体高度
         ComboBox1动画方式.Text = If(动画方式 = "", "直接显示", 动画方式)

@@ -29,7 +29,7 @@ Public Class 设置测试
         运行(Sub()
             新启动()
             Assert.Equal({"设置记录"}, File.ReadAllLines(程序文件路径("设置/设置.ini")))
-            Assert.Equal({"", "", "", "", "", "", ""}, {启动方式, 动画速度, 动画方式, 窗体宽度, 窗体高度, 默认视图, 设置密码})
+            Assert.Equal({"", "", "", "", "", "", ""}, {窗体X, 窗体Y, 动画方式, 窗体宽度, 窗体高度, 默认视图, 设置密码})
             Assert.False(密码是否存在)
         End Sub)
     End Sub
