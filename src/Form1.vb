@@ -279,7 +279,7 @@ Partial Public Class Form1
                 st = Str.Split(vbCr)
                 For i = 0 To st.Length - 1
 
-                    Dim s = 解密数据(st(i).ToString.Trim(), DES密钥("DES_KEY_PLACEHOLDER"))
+                    Dim s = 解密数据(st(i).Trim(), DES密钥("DES_KEY_PLACEHOLDER"))
                     Dim shortcut As Object = Nothing
                     If s.Contains(".lnk") Then
                         Dim shell As WshShell
@@ -353,11 +353,9 @@ Partial Public Class Form1
                 ListBox1我的软件排序.Items.Add(ListView1我的软件.Items(i).Tag)
                 所有的软件 = 所有的软件 & 加密数据(ListView1我的软件.Items(i).Tag, DES密钥("DES_KEY_PLACEHOLDER")) & vbCrLf
             Next
-            Dim str As String
-            str = 所有的软件
             ' The list file is fully overwritten before the view is rebuilt, so it is saved even
             ' if a rebuild step fails.
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\软件列表.mbj", str, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\软件列表.mbj", 所有的软件, False)
 
             ' Both image lists are cleared with the items, so icon indexes restart at 0 and again
             ' match each item's position.

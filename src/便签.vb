@@ -177,12 +177,12 @@ Public Class 便签
                     提醒时间.InnerText = ""
                 End If
                 set1便签.AppendChild(提醒时间)
-                Dim 提醒时分 As System.Xml.XmlElement = xml.CreateElement("时")
-                提醒时分.InnerText = Me.TextBox1时.Text
-                set1便签.AppendChild(提醒时分)
-                Dim 提醒时秒 As System.Xml.XmlElement = xml.CreateElement("分")
-                提醒时秒.InnerText = Me.TextBox1分.Text
-                set1便签.AppendChild(提醒时秒)
+                Dim 提醒时 As System.Xml.XmlElement = xml.CreateElement("时")
+                提醒时.InnerText = Me.TextBox1时.Text
+                set1便签.AppendChild(提醒时)
+                Dim 提醒分 As System.Xml.XmlElement = xml.CreateElement("分")
+                提醒分.InnerText = Me.TextBox1分.Text
+                set1便签.AppendChild(提醒分)
                 Dim 创建时间 As String = ""
                 创建时间 = Now.ToString("yyyyMMddHHmmssfff")
                 Dim 便签号 As System.Xml.XmlElement = xml.CreateElement("便签号")
@@ -236,16 +236,16 @@ Public Class 便签
                     显示便签1.背景1 = 保存背景颜色
                     显示便签1.字体 = 代码转颜色(保存字体颜色)
                     显示便签1.字体1 = 保存字体颜色
-                    显示便签1.窗口width = "128"
-                    显示便签1.窗口height = "147"
+                    显示便签1.窗口width = 128
+                    显示便签1.窗口height = 147
                     显示便签1.针头 = Me.ComboBox1便签针头.SelectedIndex
                     显示便签1.Label1时间.Text = 时间
                     桌面便签集合.Add(显示便签1)
                     显示便签1.Show()
                 End If
                 '添加到提醒
-                If Me.CheckBox1提醒.Checked = True And CDate(Me.DateTimePicker1日期.Text) = CDate(Now.Date) Then
-                    主窗体.DataGridView1便签提醒.Rows.Add(创建时间, CStr(Me.DateTimePicker1日期.Text + "  " + Me.TextBox1时.Text + "点" + Me.TextBox1分.Text))
+                If Me.CheckBox1提醒.Checked = True And CDate(Me.DateTimePicker1日期.Text) = Now.Date Then
+                    主窗体.DataGridView1便签提醒.Rows.Add(创建时间, Me.DateTimePicker1日期.Text + "  " + Me.TextBox1时.Text + "点" + Me.TextBox1分.Text)
                 End If
                 Me.RichTextBox1.Text = ""
 
@@ -294,7 +294,7 @@ Public Class 便签
                 ' Exit For is needed to stop indexing past the end. The first matching window is
                 ' closed and removed.
                 For 遍历1 = 0 To 桌面便签集合.Count - 1
-                    If CType(桌面便签集合(遍历1), 显示便签).便签id = 便签id Then
+                    If 桌面便签集合(遍历1).便签id = 便签id Then
                         桌面便签集合(遍历1).Close()
                         桌面便签集合.RemoveAt(遍历1)
                         Exit For

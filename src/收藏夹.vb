@@ -102,18 +102,18 @@ Public Class 收藏夹
 
     Private Sub TextBox1网址_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1网址.KeyPress
         ' Enter runs the click handler, which ignores sender and e.
-        If e.KeyChar = Chr(&HD) Then Me.Button1确定添加_Click(Nothing, Nothing)
+        If e.KeyChar = ControlChars.Cr Then Me.Button1确定添加_Click(Nothing, Nothing)
 
     End Sub
 
     Private Sub TextBox1名称_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1名称.KeyPress
-        If e.KeyChar = Chr(&HD) Then Me.Button1确定添加_Click(Nothing, Nothing)
+        If e.KeyChar = ControlChars.Cr Then Me.Button1确定添加_Click(Nothing, Nothing)
 
     End Sub
 
 
     Private Sub TextBox1排序_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1排序.KeyPress
-        If e.KeyChar = Chr(&HD) Then Me.Button1确定添加_Click(Nothing, Nothing)
+        If e.KeyChar = ControlChars.Cr Then Me.Button1确定添加_Click(Nothing, Nothing)
 
     End Sub
 
