@@ -10,7 +10,7 @@ Partial Public Class Form1
     Public Declare Function AnimateWindow Lib "user32" _
     (ByVal hwnd As IntPtr, _
     ByVal dwTime As Integer, ByVal dwFlags As Integer) As Boolean
-    Public han As IntPtr
+    Public 主窗体句柄 As IntPtr
     Dim 程序已启动 As Boolean
     Dim 广告 As String
 
@@ -52,7 +52,7 @@ Partial Public Class Form1
             '防止重复启动****************************************
 
             '主窗体句柄
-            han = Me.Handle
+            主窗体句柄 = Me.Handle
             '主窗体句柄
 
             If My.Computer.FileSystem.FileExists(Application.StartupPath & "\皮肤.dll") Then
@@ -183,13 +183,13 @@ Partial Public Class Form1
             ' When a password is set, a wrong entry closes nothing and opens nothing; the dialog
             ' simply does not appear.
             If 密码是否存在 Then
-                If tb_pwd = 设置密码 Then
-                    Dim Form2sett As New 软件设置
-                    Form2sett.ShowDialog()
+                If 输入密码 = 设置密码 Then
+                    Dim 设置窗体 As New 软件设置
+                    设置窗体.ShowDialog()
                 End If
             Else
-                Dim Form2sett As New 软件设置
-                Form2sett.ShowDialog()
+                Dim 设置窗体 As New 软件设置
+                设置窗体.ShowDialog()
             End If
         Catch ex As Exception
             写入错误日志(ex.Message.ToString & vbCrLf & ex.StackTrace.ToString)
@@ -710,7 +710,7 @@ Partial Public Class Form1
         If Not 已锁定.Contains(列表) Then
             已锁定.Add(列表)
             列表.Visible = False
-        ElseIf Not 密码是否存在 OrElse tb_pwd = 设置密码 Then
+        ElseIf Not 密码是否存在 OrElse 输入密码 = 设置密码 Then
             已锁定.Remove(列表)
             列表.Visible = True
         End If

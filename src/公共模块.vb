@@ -101,7 +101,7 @@ Public Module 公共模块
     End Property
 
     ''' <summary>向用户询问密码</summary>
-    Public ReadOnly Property tb_pwd As String
+    Public ReadOnly Property 输入密码 As String
         Get
             Return InputBox("请输入密码", "密码")
         End Get
